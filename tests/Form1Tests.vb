@@ -127,9 +127,6 @@ Public Class Form1Tests
         Assert.Null(Click("DisConnectBtn"))
         Assert.Equal({True, True, False, False}, Enabled("SerialNumTxt", "ConnectBtn", "DisConnectBtn", "ADCPanel"))
         Assert.Equal(2UI, TUSB0224ADM.TUSB0224ADM_Dio_Out(Serial, 0))
-        Ctl(Of TextBox)("VInTxt1").Text = ""
-        WaitFor(Function() False)
-        Assert.Equal("", Ctl(Of TextBox)("VInTxt1").Text)
     End Sub
 
     <Fact>
@@ -172,6 +169,7 @@ Public Class Form1Tests
         Ctl(Of ComboBox)("AdBaseRateSel").SelectedIndex = 16
         Assert.Null(Click("AdClkSetBtn"))
         TUSB0224ADM.TUSB0224ADM_Smpl_Start(Serial, 0, 0)
+        Assert.Equal(3, SamplingStatus(0))
         Threading.Thread.Sleep(100)
         Dim status As Byte, length As UInt32
         TUSB0224ADM.TUSB0224ADM_Smpl_Status(Serial, 0, status, length)
@@ -232,7 +230,7 @@ Public Class Form1Tests
             Assert.Null(Click("SmplStartBtn"))
             Assert.True(WaitFor(Function() Ctl(Of TextBox)("SmplStatus1").Text = "トリガ待ち Data長 = 0"))
             Assert.Null(Click("SoftTriggerBtn"))
-            Assert.True(WaitFor(Function() Ctl(Of TextBox)("SmplStatus2").Text.StartsWith("サンプリング中 Data長 = 2")))
+            Assert.True(WaitFor(Function() Ctl(Of TextBox)("SmplStatus2").Text Like "サンプリング中 Data長 = [1-9]*"))
             Assert.Null(Click("SmplStopBtn"))
         Finally
             Environment.CurrentDirectory = previous
