@@ -100,9 +100,11 @@ static void update(void)
 uint32_t TUSB0224ADM_Connect(const char *serial)
 {
 	uint32_t st = check(serial);
-	if (st == 0) return 7;
-	if (st == 2) connected = 1;
-	return st == 2 ? 0 : st;
+	if (st == 2) {
+		connected = 1;
+		return 0;
+	}
+	return st == 0 ? 7 : st;
 }
 
 uint32_t TUSB0224ADM_DisConnect(const char *serial)
