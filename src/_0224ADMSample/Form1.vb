@@ -12,7 +12,7 @@ Public Class Form1
     ''' <summary>
     ''' Filled by Get_Calib_Val from nine driver values per channel. Both entries under second index
     ''' 1 get the same three values, so there the third index makes no difference. GetCOffset picks
-    ''' the second index from coupling (0 = DC) and the third from the attenuator (0 = *1).
+    ''' the second index from the attenuator (0 = *1) and the third from coupling (0 = DC).
     ''' </summary>
     Dim CalibOffset(1, 1, 1, 2) As Integer              'キャリブレーションオフセット値'[CH(0-1)][0-1][0-1][増幅器(0-2)]
     ''' <summary>
@@ -111,8 +111,14 @@ Public Class Form1
         ' The driver fills nine offsets and six V/LSB values per channel.
         Dim C1O(8) As Integer                   'CAL_DATAオフセット(C1O[0 - 8])
         Dim C1L(5) As Double                    'CalibLsbv(C1L[0 - 5])
+        Dim st As UInt32
+        ' If a channel query fails, that channel keeps its previous values.
         For ch As Integer = 0 To 1 Step 1
-            TUSB0224ADM.TUSB0224ADM_Calib_Val(SerialNumTxt.Text, ch, C1O, C1L)
+            st = TUSB0224ADM.TUSB0224ADM_Calib_Val(SerialNumTxt.Text, ch, C1O, C1L)
+            If (st <> 0) Then
+                MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
+                Continue For
+            End If
             CalibOffset(ch, 0, 0, 0) = C1O(0)       'オフセット(x1 AC)
             CalibOffset(ch, 0, 0, 1) = C1O(1)       'オフセット(x3 AC)
             CalibOffset(ch, 0, 0, 2) = C1O(2)       'オフセット(x10 AC)
@@ -410,7 +416,10 @@ Public Class Form1
         ' PreTrg allows 0 to 1048576.
         PreLen = PreTrg.Value
         st = TUSB0224ADM.TUSB0224ADM_Smpl_Start(SerialNumTxt.Text, PreLen, 0)
-        If (st <> 0) Then MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
+        If (st <> 0) Then
+            MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
+            Exit Sub
+        End If
 
         Dim dt As System.DateTime = System.DateTime.Now
         Dim fdt As String = dt.ToString("yyyyMMdd_HHmmss")        '現在日時
@@ -519,12 +528,12 @@ Public Class Form1
             G = IIf(Ch1Gain0.Checked, 0, IIf(Ch1Gain1.Checked, 1, 2))
             Dim SP As Integer = IIf(Ch1Att1.Checked, 0, 1)
             Dim AC As Integer = IIf(Ch1DC.Checked, 0, 1)
-            GetCOffset = CalibOffset(0, AC, SP, G)
+            GetCOffset = CalibOffset(0, SP, AC, G)
         Else
             G = IIf(Ch2Gain0.Checked, 0, IIf(Ch2Gain1.Checked, 1, 2))
             Dim SP As Integer = IIf(Ch2Att1.Checked, 0, 1)
             Dim AC As Integer = IIf(Ch2DC.Checked, 0, 1)
-            GetCOffset = CalibOffset(1, AC, SP, G)
+            GetCOffset = CalibOffset(1, SP, AC, G)
         End If
     End Function
     Private Function GetLsbv(ch As Integer) As Double
