@@ -70,27 +70,27 @@ Public Class Form1
         End Select
     End Sub
     Private Sub InputCheck()
-        Dim ad, gc, dc As Byte
+        Dim sens, couple, gain As Byte
         Dim st As UInt32
         ' If a channel query fails, that channel's radio buttons keep their previous state.
         PreInputInitialize = True
-        st = TUSB0224ADM.TUSB0224ADM_Ad_InputChk(SerialNumTxt.Text, 0, ad, gc, dc) '入力設定確認Ch1
+        st = TUSB0224ADM.TUSB0224ADM_Ad_InputChk(SerialNumTxt.Text, 0, sens, couple, gain) '入力設定確認Ch1
         If (st <> 0) Then
             MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
         Else
             ' Any nonzero value selects *1/10.
-            If ad = 0 Then Ch1Att1.Checked = True Else Ch1Att10.Checked = True
-            If gc = 0 Then Ch1DC.Checked = True Else Ch1AC.Checked = True
+            If sens = 0 Then Ch1Att1.Checked = True Else Ch1Att10.Checked = True
+            If couple = 0 Then Ch1DC.Checked = True Else Ch1AC.Checked = True
             ' 0 selects *1, 1 selects *3, and any other value selects *10.
-            If dc = 0 Then Ch1Gain0.Checked = True Else If dc = 1 Then Ch1Gain1.Checked = True Else Ch1Gain2.Checked = True
+            If gain = 0 Then Ch1Gain0.Checked = True Else If gain = 1 Then Ch1Gain1.Checked = True Else Ch1Gain2.Checked = True
         End If
-        st = TUSB0224ADM.TUSB0224ADM_Ad_InputChk(SerialNumTxt.Text, 1, ad, gc, dc) '入力設定確認Ch2
+        st = TUSB0224ADM.TUSB0224ADM_Ad_InputChk(SerialNumTxt.Text, 1, sens, couple, gain) '入力設定確認Ch2
         If (st <> 0) Then
             MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
         Else
-            If ad = 0 Then Ch2Att1.Checked = True Else Ch2Att10.Checked = True
-            If gc = 0 Then Ch2DC.Checked = True Else Ch2AC.Checked = True
-            If dc = 0 Then Ch2Gain0.Checked = True Else If dc = 1 Then Ch2Gain1.Checked = True Else Ch2Gain2.Checked = True
+            If sens = 0 Then Ch2Att1.Checked = True Else Ch2Att10.Checked = True
+            If couple = 0 Then Ch2DC.Checked = True Else Ch2AC.Checked = True
+            If gain = 0 Then Ch2Gain0.Checked = True Else If gain = 1 Then Ch2Gain1.Checked = True Else Ch2Gain2.Checked = True
         End If
         PreInputInitialize = False
     End Sub
@@ -318,18 +318,18 @@ Public Class Form1
     End Sub
 
     Private Sub Ch1InputChange(sender As Object, e As EventArgs) Handles Ch1Att1.CheckedChanged, Ch1Att10.CheckedChanged, Ch1DC.CheckedChanged, Ch1AC.CheckedChanged, Ch1Gain0.CheckedChanged, Ch1Gain1.CheckedChanged, Ch1Gain2.CheckedChanged
-        Dim ad, gc, dc As Byte
+        Dim sens, couple, gain As Byte
         Dim st As UInt32
         If PreInputInitialize Then Exit Sub
         If sender.GetType.Name <> "RadioButton" Then Exit Sub
         ' CheckedChanged fires both for the button being unchecked and for the one being checked,
         ' so acting only on the checked one sends a single Ad_Input call per change.
         If CType(sender, RadioButton).Checked Then      'RadioButtonのOn/Off両方で発生する為、On時のみ処理
-            ad = IIf(Ch1Att1.Checked, 0, 1)
-            gc = IIf(Ch1DC.Checked, 0, 1)
+            sens = IIf(Ch1Att1.Checked, 0, 1)
+            couple = IIf(Ch1DC.Checked, 0, 1)
             ' Gain codes are 0, 1 and 2 for *1, *3 and *10.
-            dc = IIf(Ch1Gain0.Checked, 0, IIf(Ch1Gain1.Checked, 1, 2))
-            st = TUSB0224ADM.TUSB0224ADM_Ad_Input(SerialNumTxt.Text, 0, ad, gc, dc)
+            gain = IIf(Ch1Gain0.Checked, 0, IIf(Ch1Gain1.Checked, 1, 2))
+            st = TUSB0224ADM.TUSB0224ADM_Ad_Input(SerialNumTxt.Text, 0, sens, couple, gain)
             If (st <> 0) Then
                 MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
             End If
@@ -337,15 +337,15 @@ Public Class Form1
     End Sub
 
     Private Sub Ch2InputChange(sender As Object, e As EventArgs) Handles Ch2Att1.CheckedChanged, Ch2Att10.CheckedChanged, Ch2DC.CheckedChanged, Ch2AC.CheckedChanged, Ch2Gain0.CheckedChanged, Ch2Gain1.CheckedChanged, Ch2Gain2.CheckedChanged
-        Dim ad, gc, dc As Byte
+        Dim sens, couple, gain As Byte
         Dim st As UInt32
         If PreInputInitialize Then Exit Sub
         If sender.GetType.Name <> "RadioButton" Then Exit Sub
         If CType(sender, RadioButton).Checked Then      'RadioButtonのOn/Off両方で発生する為、On時のみ処理
-            ad = IIf(Ch2Att1.Checked, 0, 1)
-            gc = IIf(Ch2DC.Checked, 0, 1)
-            dc = IIf(Ch2Gain0.Checked, 0, IIf(Ch2Gain1.Checked, 1, 2))
-            st = TUSB0224ADM.TUSB0224ADM_Ad_Input(SerialNumTxt.Text, 1, ad, gc, dc)
+            sens = IIf(Ch2Att1.Checked, 0, 1)
+            couple = IIf(Ch2DC.Checked, 0, 1)
+            gain = IIf(Ch2Gain0.Checked, 0, IIf(Ch2Gain1.Checked, 1, 2))
+            st = TUSB0224ADM.TUSB0224ADM_Ad_Input(SerialNumTxt.Text, 1, sens, couple, gain)
             If (st <> 0) Then
                 MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
             End If
