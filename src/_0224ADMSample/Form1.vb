@@ -109,34 +109,34 @@ Public Class Form1
 
     Private Sub Get_Calib_Val()
         ' The driver fills nine offsets and six V/LSB values per channel.
-        Dim C1O(8) As Integer                   'CAL_DATAオフセット(C1O[0 - 8])
-        Dim C1L(5) As Double                    'CalibLsbv(C1L[0 - 5])
+        Dim Offset(8) As Integer                'CAL_DATAオフセット(Offset[0 - 8])
+        Dim Lsbv(5) As Double                   'CalibLsbv(Lsbv[0 - 5])
         Dim st As UInt32
         ' If a channel query fails, that channel keeps its previous values.
         For ch As Integer = 0 To 1 Step 1
-            st = TUSB0224ADM.TUSB0224ADM_Calib_Val(SerialNumTxt.Text, ch, C1O, C1L)
+            st = TUSB0224ADM.TUSB0224ADM_Calib_Val(SerialNumTxt.Text, ch, Offset, Lsbv)
             If (st <> 0) Then
                 MessageBox.Show(TUSB0224ADM.GetErrMessage(st))
                 Continue For
             End If
-            CalibOffset(ch, 0, 0, 0) = C1O(0)       'オフセット(x1 AC)
-            CalibOffset(ch, 0, 0, 1) = C1O(1)       'オフセット(x3 AC)
-            CalibOffset(ch, 0, 0, 2) = C1O(2)       'オフセット(x10 AC)
-            CalibOffset(ch, 0, 1, 0) = C1O(3)       'オフセット(x1 DC)
-            CalibOffset(ch, 0, 1, 1) = C1O(4)       'オフセット(x3 DC)
-            CalibOffset(ch, 0, 1, 2) = C1O(5)       'オフセット(x10 DC)
-            CalibOffset(ch, 1, 0, 0) = C1O(6)       'オフセット(x1/10 AC)
-            CalibOffset(ch, 1, 0, 1) = C1O(7)       'オフセット(x1/10 AC)
-            CalibOffset(ch, 1, 0, 2) = C1O(8)       'オフセット(x1/10 AC)
-            CalibOffset(ch, 1, 1, 0) = C1O(6)       'オフセット(x1/10 DC)
-            CalibOffset(ch, 1, 1, 1) = C1O(7)       'オフセット(x1/10 DC)
-            CalibOffset(ch, 1, 1, 2) = C1O(8)       'オフセット(x1/10 DC)
-            CalibLsbv(ch, 0, 0) = C1L(0)            '  変化量(x1)
-            CalibLsbv(ch, 0, 1) = C1L(1)            '  変化量(x3)
-            CalibLsbv(ch, 0, 2) = C1L(2)            '  変化量(x10)
-            CalibLsbv(ch, 1, 0) = C1L(3)            '  変化量(x1/10)
-            CalibLsbv(ch, 1, 1) = C1L(4)            '  変化量(x1/10)
-            CalibLsbv(ch, 1, 2) = C1L(5)            '  変化量(x1/10)
+            CalibOffset(ch, 0, 0, 0) = Offset(0)    'オフセット(x1 AC)
+            CalibOffset(ch, 0, 0, 1) = Offset(1)    'オフセット(x3 AC)
+            CalibOffset(ch, 0, 0, 2) = Offset(2)    'オフセット(x10 AC)
+            CalibOffset(ch, 0, 1, 0) = Offset(3)    'オフセット(x1 DC)
+            CalibOffset(ch, 0, 1, 1) = Offset(4)    'オフセット(x3 DC)
+            CalibOffset(ch, 0, 1, 2) = Offset(5)    'オフセット(x10 DC)
+            CalibOffset(ch, 1, 0, 0) = Offset(6)    'オフセット(x1/10 AC)
+            CalibOffset(ch, 1, 0, 1) = Offset(7)    'オフセット(x1/10 AC)
+            CalibOffset(ch, 1, 0, 2) = Offset(8)    'オフセット(x1/10 AC)
+            CalibOffset(ch, 1, 1, 0) = Offset(6)    'オフセット(x1/10 DC)
+            CalibOffset(ch, 1, 1, 1) = Offset(7)    'オフセット(x1/10 DC)
+            CalibOffset(ch, 1, 1, 2) = Offset(8)    'オフセット(x1/10 DC)
+            CalibLsbv(ch, 0, 0) = Lsbv(0)           '  変化量(x1)
+            CalibLsbv(ch, 0, 1) = Lsbv(1)           '  変化量(x3)
+            CalibLsbv(ch, 0, 2) = Lsbv(2)           '  変化量(x10)
+            CalibLsbv(ch, 1, 0) = Lsbv(3)           '  変化量(x1/10)
+            CalibLsbv(ch, 1, 1) = Lsbv(4)           '  変化量(x1/10)
+            CalibLsbv(ch, 1, 2) = Lsbv(5)           '  変化量(x1/10)
         Next
         ' Format sections are positive, negative and zero: 42 shows "+000042", -7 shows "-000007"
         ' and 0 shows " 000000".
@@ -487,12 +487,12 @@ Public Class Form1
         Dim sst(1) As Byte              '各Chの状態
         ' The status byte from Smpl_Status indexes this table directly, so it must stay within
         ' 0-4.
-        Dim Ctmp(4) As String
-        Ctmp(0) = "停止中"
-        Ctmp(1) = "プレトリガ長待機"
-        Ctmp(2) = "トリガ待ち"
-        Ctmp(3) = "サンプリング中"
-        Ctmp(4) = "データオーバフロー"
+        Dim StatusText(4) As String
+        StatusText(0) = "停止中"
+        StatusText(1) = "プレトリガ長待機"
+        StatusText(2) = "トリガ待ち"
+        StatusText(3) = "サンプリング中"
+        StatusText(4) = "データオーバフロー"
         For ch As Integer = 0 To 1 Step 1
             '   サンプリング状態取得
             st = TUSB0224ADM.TUSB0224ADM_Smpl_Status(SerialNumTxt.Text, ch, sst(ch), ChLng(ch))          '各chのState
@@ -512,9 +512,9 @@ Public Class Form1
             End If
 
             If ch = 0 Then
-                SmplStatus1.Text = Ctmp(sst(ch)) & " Data長 = " & DataCnt(ch).ToString
+                SmplStatus1.Text = StatusText(sst(ch)) & " Data長 = " & DataCnt(ch).ToString
             Else
-                SmplStatus2.Text = Ctmp(sst(ch)) & " Data長 = " & DataCnt(ch).ToString
+                SmplStatus2.Text = StatusText(sst(ch)) & " Data長 = " & DataCnt(ch).ToString
             End If
         Next
     End Sub
