@@ -421,8 +421,7 @@ Public Class Form1
             Exit Sub
         End If
 
-        Dim dt As System.DateTime = System.DateTime.Now
-        Dim fdt As String = dt.ToString("yyyyMMdd_HHmmss")        '現在日時
+        Dim fdt As String = System.DateTime.Now.ToString("yyyyMMdd_HHmmss")        '現在日時
         ' Files go to the current directory and are named from the start time to the second. A
         ' second start within the same second targets the same names, and StreamWriter overwrites
         ' an existing file.
@@ -474,10 +473,10 @@ Public Class Form1
         If (st <> 0) Then
             ErrorStatus.Text = TUSB0224ADM.GetErrMessage(st)
         Else
-            DIn0Chk.Checked = IIf((dIn And 1) = 1, True, False)
-            DIn1Chk.Checked = IIf((dIn And 2) = 2, True, False)
-            DIn2Chk.Checked = IIf((dIn And 4) = 4, True, False)
-            DIn3Chk.Checked = IIf((dIn And 8) = 8, True, False)
+            DIn0Chk.Checked = (dIn And 1) = 1
+            DIn1Chk.Checked = (dIn And 2) = 2
+            DIn2Chk.Checked = (dIn And 4) = 4
+            DIn3Chk.Checked = (dIn And 8) = 8
         End If
     End Sub
 
